@@ -44,6 +44,28 @@ Public Class Configuracao
 
     End Sub
 
+    Private Sub bt_Sair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_Sair.Click
+        ' Closes without writing anything to the ini file.
+        Me.Close()
+    End Sub
+
+    Private Sub bt_Test_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_Test.Click
+
+        ' Tries the four SQL fields as they are typed, before they are confirmed.
+        Dim cnSql As New SqlConnectionStringBuilder With {
+            .DataSource = Cb_Servidor.Text, .InitialCatalog = Tb_Basedados.Text,
+            .UserID = tb_User.Text, .Password = tb_Password.Text}
+        Dim dadosSql As New AcessoDados With {.ConectionString = cnSql.ConnectionString}
+
+        Try
+            dadosSql.ExecutaSql("SELECT 1")
+            MsgBox("Ligação efectuada com sucesso !", MsgBoxStyle.Information, "Testar")
+        Catch ex As Exception
+            MsgBox("Não foi possivel ligar a base de dados !" + vbNewLine + ex.Message.ToString(), MsgBoxStyle.Critical, "Erro")
+        End Try
+
+    End Sub
+
     Private Sub Configuracao_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Printers must be listed before the saved printer is selected further down.

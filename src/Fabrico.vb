@@ -206,7 +206,8 @@ Public Class Fabrico
     End Function
 
     ''' <summary>
-    ''' Reads whether the door has an attachment, so TemAnexo can be checked afterwards.
+    ''' Reads whether the door has an attachment, so TemAnexo can be checked afterwards, and
+    ''' reserves the door for this workstation (CodigoPosto = its Posto).
     ''' </summary>
     Public Function MarcarEmUso(ByVal iPP As Integer, ByVal iAnoPP As Integer, ByVal iNoOf As Integer) As Boolean
         Dim cnSql As String
@@ -236,6 +237,7 @@ Public Class Fabrico
 
         End Try
 
+        sSql = String.Format(Fabricar_Marcar, "N'" & Replace(Constante.Posto, "'", "''") & "'", iAnoPP, iPP, iNoOf)
         Try
             dadosSql.ExecutaSql(sSql)
             Return True

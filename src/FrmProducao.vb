@@ -195,7 +195,7 @@ Public Class FrmProducao
             Visu.EnableDrillDown = False
             Visu.DisplayToolbar = False
             Visu.RefreshReport()
-            Visu.ReportSource = mymapa.a
+            Visu.ReportSource = mymapa.ReportDocument
             Visu.RefreshReport()
             Visu.Zoom(2)
             ' The reservation and the EmUso_ keys are set only after the report loads. If the
@@ -464,7 +464,7 @@ Public Class FrmProducao
         End If
 
     End Sub
-    Private Sub MudaData(sender As Object, e As EventArgs)
+    Private Sub MudaData(sender As Object, e As EventArgs) Handles mData.ValueChanged
         refresca()
     End Sub
 
