@@ -1,6 +1,6 @@
 ' Stand-in for the CrystalDecisions report engine and viewer (a renderer): the report file is a
 ' placeholder whose lines name its parameters, and the viewer shows, as text, the report's name,
-' its connection's server and database and each parameter with the values set.
+' its connection's server and database and each parameter with the value set.
 Imports System.IO
 
 Namespace CrystalDecisions.Shared
@@ -110,7 +110,20 @@ Namespace CrystalDecisions.Windows.Forms
     Public Class CrystalReportViewer
         Inherits Label
 
+        Private myReportSource As Object
+
+        ''' <summary>
+        ''' Set to Nothing, the viewer goes blank.
+        ''' </summary>
         Public Property ReportSource As Object
+            Get
+                Return myReportSource
+            End Get
+            Set(ByVal value As Object)
+                myReportSource = value
+                If value Is Nothing Then Text = ""
+            End Set
+        End Property
         Public Property ActiveViewIndex As Integer
         Public Property EnableDrillDown As Boolean
         Public Property DisplayToolbar As Boolean
@@ -147,7 +160,9 @@ Namespace CrystalDecisions.Windows.Forms
                 texto.AppendLine("Servidor: " & ligacao.ServerName & "   Base de dados: " & ligacao.DatabaseName)
             Next
             For Each parametro As CrystalDecisions.Shared.ParameterField In mapa.ParameterFields
-                texto.AppendLine(parametro.Name & " = " & String.Join(", ", parametro.CurrentValues))
+                ' The report's parameters take one value each: the last one added.
+                Dim valores As CrystalDecisions.Shared.ParameterValues = parametro.CurrentValues
+                texto.AppendLine(parametro.Name & " = " & If(valores.Count = 0, "", valores(valores.Count - 1)))
             Next
             Text = texto.ToString()
         End Sub

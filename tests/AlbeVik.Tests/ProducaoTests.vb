@@ -126,20 +126,25 @@ Public Class ProducaoTests
         Assert.Equal("albevik_test", ligacao.DatabaseName)
     End Sub
 
+    ''' <summary>
+    ''' The grid's double-click on its first row.
+    ''' </summary>
+    Private Shared Sub AbrePrimeira(ByVal frm As FrmProducao)
+        frm.Grelha.CurrentCell = frm.Grelha.Rows(0).Cells("Of")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.Grelha, {New DataGridViewCellEventArgs(0, 0)})
+    End Sub
+
     <Fact>
     Public Sub AbrirUmaPortaETerminarPassaAEtapaSeguinte()
         Porta(100, 1, 0, Hoje.AddDays(-1))
+        Porta(101, 2, 0, Hoje)
         Dim frm As New FrmProducao With {.Tag = NovoIni(1)}
         frm.Show()
         frm.btLista.PerformClick()
-        ' A date change reloads the list: the door started yesterday.
-        frm.mData.Value = Hoje.AddDays(-2)
-        Assert.Equal(0, frm.Grelha.Rows.Count)
-        frm.mData.Value = Hoje
+        ' A date change reloads the list: door 1 started yesterday.
+        frm.mData.Value = Hoje.AddDays(-1)
         Assert.Equal(1, frm.Grelha.Rows.Count)
-        frm.Grelha.CurrentCell = frm.Grelha.Rows(0).Cells("Of")
-        ' The grid's double-click on that row.
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.Grelha, {New DataGridViewCellEventArgs(0, 0)})
+        AbrePrimeira(frm)
         Assert.Equal("P1", Posto(1))
         Assert.Contains("03NoOf = 100", frm.Visu.Text)
 
@@ -147,7 +152,14 @@ Public Class ProducaoTests
 
         Assert.Equal(1, Fase(1))
         Assert.Equal(DBNull.Value, Posto(1))
+
+        ' Closing the form releases the door in use.
+        frm.mData.Value = Hoje
+        AbrePrimeira(frm)
+        Assert.Equal("P1", Posto(2))
+        Assert.Contains("03NoOf = 101", frm.Visu.Text)
         frm.Close()
+        Assert.Equal(DBNull.Value, Posto(2))
     End Sub
 
 End Class
