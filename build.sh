@@ -18,8 +18,8 @@ fi
 
 # The stand-in database: PostgreSQL on this machine, role albevik.
 read -r pgver pgname _ < <(pg_lsclusters -h | head -n 1)
-pg_ctlcluster "$pgver" "$pgname" start 2>/dev/null || true
-psql_su() { runuser -u postgres -- psql -q -v ON_ERROR_STOP=1 "$@"; }
+pg_ctlcluster "$pgver" "$pgname" start >/dev/null 2>&1 || true
+psql_su() { PGOPTIONS="-c client_min_messages=warning" runuser -u postgres -- psql -q -v ON_ERROR_STOP=1 "$@"; }
 psql_su <<'SQL'
 DO $$BEGIN
   IF NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'albevik') THEN

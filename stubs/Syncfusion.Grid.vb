@@ -246,7 +246,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 End If
                 coluna.DefaultCellStyle.Alignment = CType(1 << (4 * estilo.VerticalAlignment + estilo.HorizontalAlignment), DataGridViewContentAlignment)
                 coluna.DefaultCellStyle.Format = estilo.Format
-                coluna.DefaultCellStyle.WrapMode = If(estilo.WrapText, DataGridViewTriState.True, DataGridViewTriState.NotSet)
+                coluna.DefaultCellStyle.WrapMode = If(estilo.WrapText, DataGridViewTriState.True, DataGridViewTriState.False)
             Next
 
             myFormatos.Clear()
