@@ -20,8 +20,9 @@ Namespace INFisi_21_bd
                 da.Fill(dt)
                 ' PostgreSQL folds unquoted names to lower case: give each column the casing it has in
                 ' the statement.
+                Dim nomes As MatchCollection = Regex.Matches(sSql, "[\p{L}_][\p{L}\p{N}_]*")
                 For Each col As DataColumn In dt.Columns
-                    For Each m As Match In Regex.Matches(sSql, "[\p{L}_][\p{L}\p{N}_]*")
+                    For Each m As Match In nomes
                         If String.Equals(m.Value, col.ColumnName, StringComparison.OrdinalIgnoreCase) Then
                             col.ColumnName = m.Value
                             Exit For
