@@ -10,15 +10,20 @@ need=()
 command -v mono >/dev/null || need+=(mono-complete)
 dpkg -s libgdiplus >/dev/null 2>&1 || need+=(libgdiplus)
 command -v xvfb-run >/dev/null || need+=(xvfb xauth)
-command -v pg_ctlcluster >/dev/null || need+=(postgresql)
+[[ -n $(ls /usr/lib/postgresql/*/bin/postgres 2>/dev/null) ]] || need+=(postgresql)
 if ((${#need[@]})); then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
 fi
 
 # The stand-in database: PostgreSQL on this machine, role albevik.
-read -r pgver pgname _ < <(pg_lsclusters -h | head -n 1)
-pg_ctlcluster "$pgver" "$pgname" start >/dev/null 2>&1 || true
+pg_lsclusters -h | grep -q . || pg_createcluster "$(ls /usr/lib/postgresql | sort -V | tail -n 1)" main >/dev/null
+read -r pgver pgname pgport pgstatus _ pgdata _ < <(pg_lsclusters -h | head -n 1)
+if [[ $pgstatus != online* ]]; then
+  # A machine restored from a copy may keep the lock files of a server that no longer runs.
+  rm -f "/var/run/postgresql/.s.PGSQL.$pgport.lock" "$pgdata/postmaster.pid"
+  pg_ctlcluster "$pgver" "$pgname" start
+fi
 psql_su() { PGOPTIONS="-c client_min_messages=warning" runuser -u postgres -- psql -q -v ON_ERROR_STOP=1 "$@"; }
 psql_su <<'SQL'
 DO $$BEGIN
