@@ -59,11 +59,12 @@ Namespace INFisi_21_ini
         ''' A SQL Server connection string from the section's Servidor, Empresa, Username and Password.
         ''' </summary>
         Public Function Get_ConnectionString(ByVal sSeccao As String) As String
+            Dim info As sqlC = SQLConnectionInfo(sSeccao, "Servidor", "Empresa", "Username", "Password")
             Dim cs As New SqlClient.SqlConnectionStringBuilder With {
-                .DataSource = Ler(sSeccao, "Servidor", False),
-                .InitialCatalog = Ler(sSeccao, "Empresa", False),
-                .UserID = Ler(sSeccao, "Username", False),
-                .Password = Ler(sSeccao, "Password", True)
+                .DataSource = info.Servidor,
+                .InitialCatalog = info.BaseDeDados,
+                .UserID = info.Utilizador,
+                .Password = info.Password
             }
             Return cs.ConnectionString
         End Function
@@ -105,11 +106,7 @@ Namespace INFisi_21_ini
 
         ' The encoding: each UTF-8 byte XOR 90, in Base64.
         Private Shared Function Encripta(ByVal sValor As String) As String
-            Dim b As Byte() = Encoding.UTF8.GetBytes(sValor)
-            For i As Integer = 0 To b.Length - 1
-                b(i) = b(i) Xor CByte(90)
-            Next
-            Return Convert.ToBase64String(b)
+            Return Convert.ToBase64String(Xor90(Encoding.UTF8.GetBytes(sValor)))
         End Function
 
         Private Shared Function Desencripta(ByVal sValor As String) As String
@@ -119,10 +116,14 @@ Namespace INFisi_21_ini
             Catch ex As FormatException
                 Return ""
             End Try
+            Return Encoding.UTF8.GetString(Xor90(b))
+        End Function
+
+        Private Shared Function Xor90(ByVal b As Byte()) As Byte()
             For i As Integer = 0 To b.Length - 1
                 b(i) = b(i) Xor CByte(90)
             Next
-            Return Encoding.UTF8.GetString(b)
+            Return b
         End Function
     End Class
 
