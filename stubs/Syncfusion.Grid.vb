@@ -218,7 +218,6 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                     TableDescriptor.VisibleColumns.Add(coluna.ColumnName)
                 Next
                 MyBase.DataSource = value
-                Aplica()
             End Set
         End Property
 
