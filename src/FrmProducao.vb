@@ -74,7 +74,8 @@ Public Class FrmProducao
         ' Disabled while the stage is recorded so a second press cannot record it twice; it is
         ' enabled again at the end whatever happens.
         bt_Terminar.Enabled = False
-        ' Nothing is recorded until a row has been picked, since all three keys start at zero.
+        ' Nothing is recorded until a row has been picked, since all three keys start at zero and
+        ' go back to zero once its stage is recorded.
         If PP > 0 And AnoPP > 0 And NoOf > 0 Then
             ' Tag "2" comes from Etiquetas_Estado when the ini asks for labels on finish. Print
             ' errors are caught inside EtiquetaPrint, so the stage is still recorded if the label
@@ -86,7 +87,15 @@ Public Class FrmProducao
 
             ' Clearing the report source is how btLista_Click knows no order is open.
             Visu.ReportSource = Nothing
-            bt_Etiquetas.Tag = ""
+            ' Reinicia os valores, as at load: a second press records nothing for this order, and
+            ' opening the next one or closing the form does not release it again.
+            PP = 0
+            AnoPP = 0
+            NoOf = 0
+            EmUso_PP = 0
+            EmUso_AnoPP = 0
+            EmUso_NoOF = 0
+            Bt_PDF.Visible = False
         End If
         PdfVisu.Visible = False
         PdfVisu.SendToBack()

@@ -138,28 +138,51 @@ Public Class ProducaoTests
     Public Sub AbrirUmaPortaETerminarPassaAEtapaSeguinte()
         Porta(100, 1, 0, Hoje.AddDays(-1))
         Porta(101, 2, 0, Hoje)
-        Dim frm As New FrmProducao With {.Tag = NovoIni(1)}
-        frm.Show()
-        frm.btLista.PerformClick()
-        ' A date change reloads the list: door 1 started yesterday.
-        frm.mData.Value = Hoje.AddDays(-1)
-        Assert.Equal(1, frm.Grelha.Rows.Count)
-        AbrePrimeira(frm)
-        Assert.Equal("P1", Posto(1))
-        Assert.Contains("03NoOf = 100", frm.Visu.Text)
+        Porta(102, 3, 0, Hoje)
+        Dim saida As TextWriter = Console.Out
+        Dim etiquetas As New StringWriter
+        Console.SetOut(etiquetas)
+        Try
+            ' Imprime 2: a label for each door finished.
+            Dim frm As New FrmProducao With {.Tag = NovoIni(1, "2")}
+            frm.Show()
+            frm.btLista.PerformClick()
+            ' A date change reloads the list: door 1 started yesterday.
+            frm.mData.Value = Hoje.AddDays(-1)
+            Assert.Equal(1, frm.Grelha.Rows.Count)
+            AbrePrimeira(frm)
+            Assert.Equal("P1", Posto(1))
+            Assert.Contains("03NoOf = 100", frm.Visu.Text)
 
-        frm.bt_Terminar.PerformClick()
+            frm.bt_Terminar.PerformClick()
 
-        Assert.Equal(1, Fase(1))
-        Assert.Equal(DBNull.Value, Posto(1))
+            Assert.Equal(1, Fase(1))
+            Assert.Equal(DBNull.Value, Posto(1))
 
-        ' Closing the form releases the door in use.
-        frm.mData.Value = Hoje
-        AbrePrimeira(frm)
-        Assert.Equal("P1", Posto(2))
-        Assert.Contains("03NoOf = 101", frm.Visu.Text)
-        frm.Close()
-        Assert.Equal(DBNull.Value, Posto(2))
+            ' A second press with no new pick records nothing, now that the next station has it.
+            Sql("UPDATE isi_PrepararPortas SET Fase = 2, CodigoPosto = 'P2' WHERE PP = 1")
+            frm.bt_Terminar.PerformClick()
+            Assert.Equal(2, Fase(1))
+            Assert.Equal("P2", Posto(1))
+
+            frm.mData.Value = Hoje
+            AbrePrimeira(frm)
+            Assert.Equal("P2", Posto(1))
+            frm.bt_Terminar.PerformClick()
+            Assert.Equal(1, Fase(2))
+            Assert.Equal({"Etiqueta: OF 100 PP 2026/1 -> impressora 'Zebra'", "Etiqueta: OF 101 PP 2026/2 -> impressora 'Zebra'"},
+                         etiquetas.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+
+            ' Closing the form releases the door in use.
+            frm.btLista.PerformClick()
+            AbrePrimeira(frm)
+            Assert.Equal("P1", Posto(3))
+            Assert.Contains("03NoOf = 102", frm.Visu.Text)
+            frm.Close()
+            Assert.Equal(DBNull.Value, Posto(3))
+        Finally
+            Console.SetOut(saida)
+        End Try
     End Sub
 
 End Class
