@@ -115,7 +115,7 @@ Public Class FrmTubos
 
     Private Sub bt_Processar_Click(sender As Object, e As EventArgs) Handles bt_Processar.Click
         ' The form is disabled during the loop so a date change or refresh cannot replace the
-        ' DataSource mid-loop.
+        ' DataSource mid-loop, and enabled again even if the loop throws.
         Me.Enabled = False
         '
         Dim Sel As New Seleccionar
@@ -124,17 +124,20 @@ Public Class FrmTubos
         '
         Dim Dt As DataTable = Grelha.DataSource
         ' "Id", "Carga",  "Encomenda",  "Tipo", "Descrição"  , "Painel",   "Cliente", "Enviado"
-        For Each Linha As DataRow In Dt.Rows
-            ' Unticked rows are left untouched in the database.
-            If Linha.Item("Enviado") = True Then
-                ' Each ticked row is marked by its Id. The grid is not reloaded afterwards, so
-                ' marked rows stay visible until a refresh or date change.
-                myTubos.Marca(Linha("Id"))
-            Else
-                'Não Preparar Nada
-            End If
-        Next
-        Me.Enabled = True
+        Try
+            For Each Linha As DataRow In Dt.Rows
+                ' Unticked rows are left untouched in the database.
+                If Linha.Item("Enviado") = True Then
+                    ' Each ticked row is marked by its Id. The grid is not reloaded afterwards, so
+                    ' marked rows stay visible until a refresh or date change.
+                    myTubos.Marca(Linha("Id"))
+                Else
+                    'Não Preparar Nada
+                End If
+            Next
+        Finally
+            Me.Enabled = True
+        End Try
     End Sub
 
     Private Sub IconButton1_Click(sender As Object, e As EventArgs) Handles IconButton1.Click

@@ -42,6 +42,10 @@ Public Class TubosPortasTests
         frm.bt_Processar.PerformClick()
 
         Assert.Equal("0,1", Sql("SELECT string_agg(Enviado::text, ',' ORDER BY Id) FROM isi_Padieiras_Tubos"))
+        ' A tick cell with no value stops the loop, and the form is usable again.
+        frm.Grelha.Rows(0).Cells("Enviado").Value = DBNull.Value
+        Assert.Throws(Of InvalidCastException)(Sub() frm.bt_Processar.PerformClick())
+        Assert.True(frm.Enabled)
         frm.Close()
     End Sub
 
