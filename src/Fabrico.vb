@@ -79,10 +79,11 @@ Public Class Fabrico
         Dim Constante As New Constantes(Me.sFicheiroIni)
         Dim iEstado As Integer = Constante.Sequencia
 
-        ' TipoDePorta gives -1 when the door row is missing or the read fails, and 0 when no rule
-        ' matches. That value is written to Fase as is.
+        ' TipoDePorta gives -1 when the door row is missing or the read fails: nothing is written
+        ' then. It gives 0 when no rule matches, and that value is written to Fase as is.
         If (Constante.Sequencia >= 2) Then
             iEstado = TipoDePorta(iPP, iAnoPP, iNoOf, iEstado)
+            If iEstado = -1 Then Return False
         End If
 
         sSql = String.Format("UPDATE isi_PrepararPortas SET Fase = {0}, CodigoPosto = NULL WHERE (AnoPP = {1}) AND (PP = {2}) AND (NoOF = {3})", iEstado, iAnoPP, iPP, iNoOf, Constante.Posto)
