@@ -19,8 +19,8 @@ Public Class Mapa
         Dim myPath As String
         Dim myIni As ini.sqlC
 
-        ' The path depends on the current working directory, not on where the executable is.
-        myPath = IO.Directory.GetCurrentDirectory() & "\" & "mapas\isi_folhaRostoV3.rpt"
+        ' The report is looked for beside the executable, whatever the working directory is.
+        myPath = IO.Path.GetDirectoryName(GetType(Mapa).Assembly.Location) & "\" & "mapas\isi_folhaRostoV3.rpt"
 
         Try
             myMapa.Load(myPath)
