@@ -120,19 +120,22 @@ Public Class FrmSeleccao
 
     Private Sub bt_Processar_Click(sender As Object, e As EventArgs) Handles bt_Processar.Click
         ' Disabled so the user cannot change the date or click again while orders are being
-        ' marked.
+        ' marked, and enabled again even if the marking or the reload throws.
         Me.Enabled = False
         Dim [myClass] As New Seleccionar With {.sFicheiroIni = CStr(Me.Tag)}
 
         ' Requires Carrega to return a DataTable, or this cast fails.
         Dim dt As DataTable = CType(Grelha.DataSource, DataTable)
-        For Each Row As DataRow In dt.Rows
-            If Row("Selecionado") = True Then
-                [myClass].Update(CInt(Row("SerieOF")), CInt(Row("NoOF")), CInt(Row("AnoOF")))
-            End If
-        Next
-        ' Reloads so the list shows the orders' new state after marking.
-        Call DrawGrid()
-        Me.Enabled = True
+        Try
+            For Each Row As DataRow In dt.Rows
+                If Row("Selecionado") = True Then
+                    [myClass].Update(CInt(Row("SerieOF")), CInt(Row("NoOF")), CInt(Row("AnoOF")))
+                End If
+            Next
+            ' Reloads so the list shows the orders' new state after marking.
+            Call DrawGrid()
+        Finally
+            Me.Enabled = True
+        End Try
     End Sub
 End Class

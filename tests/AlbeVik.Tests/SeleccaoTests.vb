@@ -46,6 +46,11 @@ Public Class SeleccaoTests
         Assert.Equal("P1", Posto(2))
         Assert.Equal(DBNull.Value, Posto(1))
         Assert.Equal(1, frm.Grelha.Rows.Count)
+        ' With the database gone the reload throws, and the form is usable again.
+        Dim ini As New INFisi_21_ini.ini With {.FicheiroIni = CStr(frm.Tag)}
+        ini.Escrever("SQL", "Empresa", "nenhuma", False)
+        Assert.Throws(Of Npgsql.PostgresException)(Sub() frm.bt_Processar.PerformClick())
+        Assert.True(frm.Enabled)
         frm.Close()
     End Sub
 
