@@ -52,7 +52,7 @@ Public Class FrmProducao
     Private Sub bt_Processar_Click(sender As System.Object, e As System.EventArgs)
         If PP > 0 And AnoPP > 0 And NoOf > 0 Then
             myFab.Fabrico_Update(PP, AnoPP, NoOf)
-            myFab.Fabrico_UltimaEtapa(AnoOf, NoOf)
+            myFab.Fabrico_UltimaEtapa(NoOf, AnoOf)
             DrawGrid()
             ' Reinicia os valores
             EmUso_PP = 0
