@@ -24,7 +24,7 @@ Public Class Constantes
         objIni = Nothing
     End Sub
 
-    Public ReadOnly Property SectorDeProduao() As String
+    Public ReadOnly Property SectorDeProducao() As String
         Get
             Return mySectorProducao
         End Get
@@ -52,9 +52,7 @@ Public Class Constantes
     ''' </summary>
     Public Function TransformaEmInteiro(ByVal oValor As Object) As Integer
         Try
-            Dim myType As Integer
-            myType = Integer.Parse(oValor)
-            Return myType
+            Return Integer.Parse(oValor)
         Catch ex As Exception
             Return 0
         End Try

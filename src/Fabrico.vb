@@ -143,7 +143,7 @@ Public Class Fabrico
         cnSql = objIni.Get_ConnectionString("SQL")
 
         Dim Constante As New Constantes(Me.sFicheiroIni)
-        Dim sSql As String = String.Format("SELECT MAX(Seq) AS maximo FROM isi_PostosTrabalho WHERE (SetorProd = N'{0}')", Replace(Constante.SectorDeProduao, "'", "''"))
+        Dim sSql As String = String.Format("SELECT MAX(Seq) AS maximo FROM isi_PostosTrabalho WHERE (SetorProd = N'{0}')", Replace(Constante.SectorDeProducao, "'", "''"))
 
         dadosSql = New AcessoDados With {
             .ConectionString = cnSql
