@@ -86,7 +86,7 @@ Public Class Fabrico
             If iEstado = -1 Then Return False
         End If
 
-        sSql = String.Format("UPDATE isi_PrepararPortas SET Fase = {0}, CodigoPosto = NULL WHERE (AnoPP = {1}) AND (PP = {2}) AND (NoOF = {3})", iEstado, iAnoPP, iPP, iNoOf, Constante.Posto)
+        sSql = String.Format("UPDATE isi_PrepararPortas SET Fase = {0}, CodigoPosto = NULL WHERE (AnoPP = {1}) AND (PP = {2}) AND (NoOF = {3})", iEstado, iAnoPP, iPP, iNoOf)
 
         dadosSql = New AcessoDados With {
             .ConectionString = cnSql
@@ -113,7 +113,6 @@ Public Class Fabrico
         objIni.FicheiroIni = sFicheiroIni
         cnSql = objIni.Get_ConnectionString("SQL")
 
-        Dim Constante As New Constantes(Me.sFicheiroIni)
         sSql = String.Format("UPDATE isi_PrepararPortas SET CodigoPosto = NULL WHERE (AnoPP = {0}) AND (PP = {1}) AND (NoOF = {2})", iAnoPP, iPP, iNoOf)
 
         dadosSql = New AcessoDados With {
@@ -283,7 +282,6 @@ Public Class Fabrico
         Dim sSql As String = String.Empty
         objIni.FicheiroIni = sFicheiroIni
         cnSql = objIni.Get_ConnectionString("SQL")
-        Dim Constante As New Constantes(Me.sFicheiroIni)
         sSql = String.Format("SELECT PortaSer, Pintada,JaFoiPintada FROM isi_PrepararPortas WHERE (NoOF = {0}) AND (AnoPP = {1}) AND (PP = {2})", iNoOf, iAnoPP, iPP)
         dadosSql = New AcessoDados With {
             .ConectionString = cnSql
@@ -296,16 +294,16 @@ Public Class Fabrico
             ' IIf evaluates both branches, which is only safe here because the row is known to
             ' exist.
             Dim bPintada As Boolean = IIf(IsDBNull(dtSql.Rows(0)("Pintada")), False, dtSql.Rows(0)("Pintada"))
-            Dim bAssembly As Boolean = IIf(IsDBNull(dtSql.Rows(0)("PortaSer")), False, dtSql.Rows(0)("PortaSer"))
+            Dim bPortaSer As Boolean = IIf(IsDBNull(dtSql.Rows(0)("PortaSer")), False, dtSql.Rows(0)("PortaSer"))
             Dim bJaFoiPintada As Boolean = IIf(IsDBNull(dtSql.Rows(0)("JaFoiPintada")), False, dtSql.Rows(0)("JaFoiPintada"))
 
             ' All flag combinations are covered at this stage, so the result is always 3, 2 or 4.
             If iEstado = 2 Then 'Quer dizer que acabou de ser montada
-                If Not bAssembly And Not bPintada Then
+                If Not bPortaSer And Not bPintada Then
                     TipoDePorta = 3 ' Amadeira
-                ElseIf Not bAssembly And bPintada Then
+                ElseIf Not bPortaSer And bPintada Then
                     TipoDePorta = 2 ' Pintura
-                ElseIf bAssembly Then
+                ElseIf bPortaSer Then
                     TipoDePorta = 4 ' Embalagem
                 End If
             ElseIf iEstado = 3 Then 'Quarto de Pintura ,
@@ -314,22 +312,22 @@ Public Class Fabrico
                 PortaJaPintada(iPP, iAnoPP, iNoOf)
                 ' PortaJaPintada runs before this choice and its result is ignored. A repainted
                 ' door is flagged even if that update fails.
-                If Not bAssembly Then
+                If Not bPortaSer Then
                     TipoDePorta = 3 ' Amadeira
                 Else
                     TipoDePorta = 4 ' Embalagem
                 End If
             ElseIf iEstado = 4 Then 'Prepara Embalagem
                 ' A door with PortaSer set is not matched here and gets 0.
-                If Not bAssembly Then
+                If Not bPortaSer Then
                     TipoDePorta = 5 ' Expedição
                 End If
             ElseIf iEstado = 5 Then ' Expedição
                 ' The order of these tests matters. A door with PortaSer that was already painted
                 ' ships before the unpainted PortaSer case sends it to painting.
-                If bJaFoiPintada And bAssembly Then
+                If bJaFoiPintada And bPortaSer Then
                     TipoDePorta = 5 ' Expedição
-                ElseIf Not bPintada And bAssembly Then ' Entre em Pintura
+                ElseIf Not bPintada And bPortaSer Then ' Entre em Pintura
                     TipoDePorta = 2 ' Pintura
                 ElseIf Not bPintada Then
                     TipoDePorta = 5 ' Fica por expedir

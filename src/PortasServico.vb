@@ -20,8 +20,6 @@ Public Class PortasServico
         cnSql = objIni.Get_ConnectionString("SQL")
 
 
-        Dim Constante As New Constantes(Me.sFicheiroIni)
-        Dim Est As Integer = Constante.Sequencia - 1
         Dim sData As String = dData.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
 
         sSql = String.Format("SELECT NoEnc as Encomenda, TipoSoleira as Soleira, Porta, AberV_F, LargFab, Paineis500 as [Painel 500], Paineis600 as [Painel 600], Painel, Ral, Obs as Observações FROM isi_PortasServico WHERE (Data = CONVERT(DATETIME, '{0} 00:00:00', 102))", sData)
