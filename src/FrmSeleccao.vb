@@ -17,7 +17,7 @@ Public Class FrmSeleccao
     ''' load, on each date change and after every confirm, so any ticks not yet confirmed are lost.
     ''' </summary>
     Private Sub DrawGrid()
-        Dim [myClass] As New Seleccionar With {.sFicheiroIni = CStr(Me.Tag)}
+        Dim mySeleccionar As New Seleccionar With {.sFicheiroIni = Me.Tag}
         Dim dFonte As Integer = 10
 
         With Grelha
@@ -38,7 +38,7 @@ Public Class FrmSeleccao
             .BackColor = BackColor
             ' Columns are set up after binding because the table descriptor takes its columns from
             ' this data source.
-            .DataSource = [myClass].Carrega(mData.Value)
+            .DataSource = mySeleccionar.Carrega(mData.Value)
 
             ' These stay in the bound table and are only hidden, because the confirm handler reads
             ' them to identify each order.
@@ -122,14 +122,14 @@ Public Class FrmSeleccao
         ' Disabled so the user cannot change the date or click again while orders are being
         ' marked, and enabled again even if the marking or the reload throws.
         Me.Enabled = False
-        Dim [myClass] As New Seleccionar With {.sFicheiroIni = CStr(Me.Tag)}
+        Dim mySeleccionar As New Seleccionar With {.sFicheiroIni = Me.Tag}
 
         ' Requires Carrega to return a DataTable, or this cast fails.
         Dim dt As DataTable = CType(Grelha.DataSource, DataTable)
         Try
             For Each Row As DataRow In dt.Rows
                 If Row("Selecionado") = True Then
-                    [myClass].Update(CInt(Row("SerieOF")), CInt(Row("NoOF")), CInt(Row("AnoOF")))
+                    mySeleccionar.Update(CInt(Row("SerieOF")), CInt(Row("NoOF")), CInt(Row("AnoOF")))
                 End If
             Next
             ' Reloads so the list shows the orders' new state after marking.
