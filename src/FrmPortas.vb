@@ -17,8 +17,6 @@ Public Class FrmPortas
     End Sub
 
     Private Sub DrawGrid()
-        Dim f As New Seleccionar
-        f.sFicheiroIni = Me.Tag
         ' Applied to the record cells of every column below, so one change resizes them all.
         Dim nFontSize As Integer = 12
 

@@ -255,10 +255,6 @@ Public Class FrmProducao
 
 #Region "GRELHAS"
     Private Sub DrawGrid()
-        With New Seleccionar
-            .sFicheiroIni = Me.Tag
-
-        End With
         Dim TAMANHO_LETRA As Integer = 10
         With Grelha
             .BringToFront()

@@ -18,10 +18,6 @@ Public Class FrmTubos
     ''' </summary>
     Private Sub DrawGrid()
         '
-        Dim Sel As New Seleccionar
-        '
-        Sel.sFicheiroIni = Tag
-        '
         Dim tamTexto As Integer = 10
         With Grelha
             .BorderStyle = BorderStyle.None
@@ -117,10 +113,6 @@ Public Class FrmTubos
         ' The form is disabled during the loop so a date change or refresh cannot replace the
         ' DataSource mid-loop, and enabled again even if the loop throws.
         Me.Enabled = False
-        '
-        Dim Sel As New Seleccionar
-        '
-        Sel.sFicheiroIni = Tag
         '
         Dim Dt As DataTable = Grelha.DataSource
         ' "Id", "Carga",  "Encomenda",  "Tipo", "Descrição"  , "Painel",   "Cliente", "Enviado"
