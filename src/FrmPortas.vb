@@ -23,9 +23,9 @@ Public Class FrmPortas
 
         With Grelha
             .BorderStyle = BorderStyle.None
-            .GridVisualStyles = CType(12, Syncfusion.Windows.Forms.GridVisualStyles)
+            .GridVisualStyles = Syncfusion.Windows.Forms.GridVisualStyles.Office2016Black
             .EnableAutoSize = True
-            .AllowedOptimizations = CType(1, Syncfusion.Grouping.EngineOptimizations)
+            .AllowedOptimizations = Syncfusion.Grouping.EngineOptimizations.DisableCounters
             .ShowGroupDropArea = False
             .TableOptions.AllowSortColumns = False
             .Table.DefaultRecordRowHeight = 40

@@ -21,9 +21,9 @@ Public Class FrmTubos
         Dim tamTexto As Integer = 10
         With Grelha
             .BorderStyle = BorderStyle.None
-            .GridVisualStyles = CType(12, Syncfusion.Windows.Forms.GridVisualStyles)
+            .GridVisualStyles = Syncfusion.Windows.Forms.GridVisualStyles.Office2016Black
             .EnableAutoSize = True
-            .AllowedOptimizations = CType(1, Syncfusion.Grouping.EngineOptimizations)
+            .AllowedOptimizations = Syncfusion.Grouping.EngineOptimizations.DisableCounters
             .ShowGroupDropArea = False
             .TableOptions.AllowSortColumns = False                  ' Desativar Ordenação das Colunas
             .Table.DefaultRecordRowHeight = 40                      ' Altura das Linhas da Grelha
