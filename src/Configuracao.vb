@@ -12,18 +12,18 @@ Public Class Configuracao
         ' is shown or loaded.
         Dim miIni As New ini() With {.FicheiroIni = Me.Tag}
 
-        miIni.Escrever("SQL", "Servidor", Cb_Servidor.Text.ToString, False)
-        miIni.Escrever("SQL", "Username", tb_User.Text.ToString, False)
+        miIni.Escrever("SQL", "Servidor", Cb_Servidor.Text, False)
+        miIni.Escrever("SQL", "Username", tb_User.Text, False)
         ' Only the password passes True as the last argument; Ler must use the same flag, as Load
         ' does, or the stored value won't read back as entered.
-        miIni.Escrever("SQL", "Password", tb_Password.Text.ToString, True)
-        miIni.Escrever("SQL", "Empresa", Tb_Basedados.Text.ToString, False)
+        miIni.Escrever("SQL", "Password", tb_Password.Text, True)
+        miIni.Escrever("SQL", "Empresa", Tb_Basedados.Text, False)
 
         '-- Posto * * * * * * * * * * * * * 
-        miIni.Escrever("Posto", "Posto", tb_Posto.Text.ToString, False)
-        miIni.Escrever("Posto", "linha", tb_Linha.Text.ToString, False)
-        miIni.Escrever("Posto", "Sector", cbSector.Text.ToString, False)
-        miIni.Escrever("Posto", "Sequencia", tb_Sequencia.Text.ToString, False)
+        miIni.Escrever("Posto", "Posto", tb_Posto.Text, False)
+        miIni.Escrever("Posto", "linha", tb_Linha.Text, False)
+        miIni.Escrever("Posto", "Sector", cbSector.Text, False)
+        miIni.Escrever("Posto", "Sequencia", tb_Sequencia.Text, False)
 
         '-- Etiquetas * * * * * * * * * 
         If rbPergunta.Checked Then
@@ -37,7 +37,7 @@ Public Class Configuracao
         End If
         ' SelectedItem is Nothing when no printer is installed, so an empty string is stored.
         miIni.Escrever("Etiquetas", "Impressora", If(cbImpressoras.SelectedItem, "").ToString, False)
-        miIni.Escrever("Etiquetas", "Local", tb_LocalEtiq.Text.ToString, False)
+        miIni.Escrever("Etiquetas", "Local", tb_LocalEtiq.Text, False)
 
         miIni = Nothing
         Me.Close()
@@ -61,7 +61,7 @@ Public Class Configuracao
             dadosSql.ExecutaSql("SELECT 1")
             MsgBox("Ligação efectuada com sucesso !", MsgBoxStyle.Information, "Testar")
         Catch ex As Exception
-            MsgBox("Não foi possivel ligar a base de dados !" + vbNewLine + ex.Message.ToString(), MsgBoxStyle.Critical, "Erro")
+            MsgBox("Não foi possivel ligar a base de dados !" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Erro")
         End Try
 
     End Sub

@@ -216,7 +216,7 @@ Public Class FrmProducao
             bt_Terminar.Select()
 
         Catch ex As Exception
-            MsgBox("Erro ao visualizar o mapa !" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox("Erro ao visualizar o mapa !" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         End Try
 
         ' The PDF button is shown only when the order just loaded has an attachment.

@@ -25,12 +25,11 @@ Public Class Mapa
         Try
             myMapa.Load(myPath)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
         End Try
 
         Dim objIni As New INFisi_21_ini.ini
         objIni.FicheiroIni = sFicheiroIni
-        myIni = New ini.sqlC
         myIni = objIni.SQLConnectionInfo("Sql", "Servidor", "Empresa", "Username", "Password")
 
         Try
@@ -48,7 +47,7 @@ Public Class Mapa
                 Next
             Next
         Catch ex As Exception
-            MsgBox("Não foi possivel ligar o mapa a base de dados !" + vbNewLine + ex.Message.ToString(), MsgBoxStyle.Critical, "Erro")
+            MsgBox("Não foi possivel ligar o mapa a base de dados !" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Erro")
         End Try
     End Sub
 
@@ -72,7 +71,7 @@ Public Class Mapa
                 End Select
             Next
         Catch ex As Exception
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
         End Try
         Return True
     End Function
